@@ -13,11 +13,11 @@ Module ModGlobal
     ''' </summary>
     Public Sub ValidaServicio()
         Try
-            ws.Url = "http://203.0.113.7/Antilavado/wsAntilavado.asmx"
+            ws.Url = My.Settings.SelsaRia_wsAntilavado_wsAntilavado
             ws.EstaActivo()
         Catch ex As Exception
             Try
-                ws.Url = "http://203.0.113.44/Antilavado/wsAntilavado.asmx"
+                ws.Url = My.Settings.wsAntilavadoRespaldo
                 ws.EstaActivo()
             Catch ex2 As Exception
                 Throw New Exception("No se pudo conectar con el servicio web Facturacion")
