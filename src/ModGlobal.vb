@@ -94,7 +94,7 @@ Module ModGlobal
                     ' Only a single space in ColoniaExt selects the national address. Any other
                     ' value, including "", takes the foreign branch.
                     If .ColoniaExt <> " " Then
-                        domic.AgregarDomicilioExtranjero(.ClavePais, .EstadoExt, .CiudadExt, .ColoniaExt, .CalleExt, .NumeroExteriorExt, .CodigoPostalExt, .NumeroInteriorExt)
+                        domic.AgregarDomicilioExtranjero(.PaisExt, .EstadoExt, .CiudadExt, .ColoniaExt, .CalleExt, .NumeroExteriorExt, .CodigoPostalExt, .NumeroInteriorExt)
                     Else
                         domic.AgregarDomicilioNacional(ValidaDomicilio(.Colonia), ValidaDomicilio(.Calle), ValidaDomicilio(.NumeroExterior), ValidaCP(.CodigoPostal), ValidaDomicilio(.NumeroInterior))
                     End If
