@@ -124,6 +124,7 @@ Public Class clsArchivo
 
             End While
         End Using
+        IO.File.Delete(tempXmlFile)
 
 
         If totErrores.ToString <> "" Then

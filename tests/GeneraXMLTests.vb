@@ -3,8 +3,11 @@ Imports System.IO
 Public Class GeneraXMLTests
     <Fact>
     Sub PersonaFisicaConDosOperaciones()
+        Dim temporales() As String = Directory.GetFiles(Path.GetTempPath(), "tmp*.tmp")
         Dim carpeta As String = Genera({Fisica("PELJ800517AB1")}, {Operacion("PELJ800517AB1", "2026-03-05T10:00:00"), Operacion("PELJ800517AB1", "pendiente")})
         Assert.Contains("fue Generado Correctamente", Errores.ToString)
+        ' The copy that the schema check reads from the temp folder is gone afterwards.
+        Assert.Empty(Directory.GetFiles(Path.GetTempPath(), "tmp*.tmp").Except(temporales))
         Dim xml As XDocument = Leer(carpeta)
         Dim persona As XElement = xml.Descendants(Tpp + "persona_fisica").Single()
         Assert.Equal("JOSEMARIA ", persona.Element(Tpp + "nombre").Value)
