@@ -20,8 +20,7 @@ Public Class clsArchivo
         ' Nothing means no informe yet; earlier ones are copied so each call appends rather than
         ' replaces.
         If Me.Archivo.informe IsNot Nothing Then
-            Dim personas() As informe_type = Me.Archivo.informe
-            For Each p As informe_type In personas
+            For Each p As informe_type In Me.Archivo.informe
                 list.Add(p)
             Next
         End If
@@ -39,12 +38,7 @@ Public Class clsArchivo
     ''' </summary>
     Public Function GeneraXML(ByVal RutaArchivo As String, ByVal filename As String, Optional ByVal SobreescribirArchivos As Boolean = True, Optional ByVal BorrarArchivoSiError As Boolean = False) As Boolean
         Try
-            Dim archivoExitoso As Boolean = False
-            Dim RutaNewArchivo As String
-            Dim path As String = RutaArchivo
-
-
-            RutaNewArchivo = IO.Path.Combine(path, filename)
+            Dim RutaNewArchivo As String = IO.Path.Combine(RutaArchivo, filename)
 
             If IO.File.Exists(RutaNewArchivo) Then
                 If SobreescribirArchivos Then
@@ -57,18 +51,16 @@ Public Class clsArchivo
             End If
 
             Dim tw As New XmlTextWriter(RutaNewArchivo, System.Text.Encoding.UTF8)
-            Dim serializerRazonesAuto As New XmlSerializer(GetType(archivo_type))
+            Dim serializer As New XmlSerializer(GetType(archivo_type))
 
-            serializerRazonesAuto.Serialize(tw, Archivo)
+            serializer.Serialize(tw, Archivo)
             ' The writer must be closed before the file is loaded again, or the content may not be
             ' flushed yet.
             tw.Close()
 
-            Dim xmlStr As XDocument = XDocument.Load(RutaNewArchivo)
+            Dim xmlDoc As XDocument = XDocument.Load(RutaNewArchivo)
 
-            Dim ValidaXMLExitoso As Boolean = ValidaXML(xmlStr)
-
-            If ValidaXMLExitoso Then
+            If ValidaXML(xmlDoc) Then
                 Return True
             Else
                 ' A file that fails validation stays on disk unless BorrarArchivoSiError is True.
@@ -86,7 +78,7 @@ Public Class clsArchivo
     End Function
 
     Private Function ValidaXML(ByVal xml As XDocument, Optional ByVal xsdNameSpace As String = "") As Boolean
-        Dim Errores As Boolean = True
+        Dim Valido As Boolean = True
         Dim settings As New XmlReaderSettings()
         ' Reset on every validation so messages from an earlier run do not cause a later one to
         ' fail.
@@ -97,12 +89,9 @@ Public Class clsArchivo
         End If
 
         Dim schemaPath As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim xsdPath As String = ""
-
-
         ' The schema must be at XSD\tpp.xsd under the application base directory; if it is
         ' missing, the exception makes GeneraXML return False.
-        xsdPath = IO.Path.Combine(schemaPath, "XSD\tpp.xsd")
+        Dim xsdPath As String = IO.Path.Combine(schemaPath, "XSD\tpp.xsd")
 
 
         settings.Schemas.Add(xsdNameSpace, xsdPath)
@@ -114,11 +103,9 @@ Public Class clsArchivo
         Dim tempXmlFile As String = IO.Path.GetTempFileName()
         xml.Save(tempXmlFile)
 
-        Dim reader As XmlReader = XmlReader.Create(tempXmlFile, settings)
-
         ' Reading through to the end is what drives validation; problems arrive only through the
         ' handler.
-        Using reader
+        Using reader As XmlReader = XmlReader.Create(tempXmlFile, settings)
             While reader.Read()
                 ' do nothing
 
@@ -128,10 +115,10 @@ Public Class clsArchivo
 
 
         If totErrores.ToString <> "" Then
-            Errores = False
+            Valido = False
         End If
 
-        Return Errores
+        Return Valido
 
     End Function
 
