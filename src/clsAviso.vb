@@ -39,8 +39,7 @@ Public Class clsAviso
         Dim list As New List(Of dueno_beneficiario_type)
         ' Earlier beneficiaries are kept, so each call appends.
         If Aviso.dueno_beneficiario IsNot Nothing Then
-            Dim benes() As dueno_beneficiario_type = Aviso.dueno_beneficiario
-            For Each p As dueno_beneficiario_type In benes
+            For Each p As dueno_beneficiario_type In Aviso.dueno_beneficiario
                 list.Add(p)
             Next
         End If
@@ -58,8 +57,7 @@ Public Class clsAviso
     Public Sub AgregarPersona(ByVal Persona As clsPersonaAviso)
         Dim list As New List(Of persona_aviso_type)
         If Aviso.persona_aviso IsNot Nothing Then
-            Dim personas() As persona_aviso_type = Aviso.persona_aviso
-            For Each p As persona_aviso_type In personas
+            For Each p As persona_aviso_type In Aviso.persona_aviso
                 list.Add(p)
             Next
         End If

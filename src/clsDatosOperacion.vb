@@ -11,16 +11,15 @@ Public Class clsDatosOperacion
         With Datos
             .fecha_operacion = FechaOperacion
             .codigo_postal = CodigoPostal
-            .tipo_operacion = CInt(TipoOperacion)
-            .cantidad = CInt(Cantidad)
+            .tipo_operacion = TipoOperacion
+            .cantidad = Cantidad
         End With
     End Sub
     Public Sub AgregarLiquidacion(ByVal Fecha As String, ByVal InstrumentoMonetario As String, ByVal TipoMoneda As Integer, ByVal MontoOperacion As Decimal)
         Dim liquidacion As New List(Of datos_liquidacion_type)
         ' Earlier liquidaciones are kept, so each call appends one payment.
         If Datos.datos_liquidacion IsNot Nothing Then
-            Dim liq() As datos_liquidacion_type = Datos.datos_liquidacion
-            For Each p As datos_liquidacion_type In liq
+            For Each p As datos_liquidacion_type In Datos.datos_liquidacion
                 liquidacion.Add(p)
             Next
         End If
@@ -29,7 +28,7 @@ Public Class clsDatosOperacion
         With liqui
             .instrumento_monetario = InstrumentoMonetario
             .fecha_pago = Fecha
-            .moneda = CInt(TipoMoneda)
+            .moneda = TipoMoneda
             ' Math.Round with no mode rounds halves to even: 10.125 gives 10.12, and 10.135 gives
             ' 10.14.
             .monto_operacion = Math.Round(MontoOperacion, 2)

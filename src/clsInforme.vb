@@ -11,8 +11,7 @@ Public Class clsInforme
         Dim list As New List(Of aviso_type)
         ' Earlier avisos are kept, so each call appends in call order.
         If Me.Informe.aviso IsNot Nothing Then
-            Dim avisos() As aviso_type = Me.Informe.aviso
-            For Each p As aviso_type In avisos
+            For Each p As aviso_type In Me.Informe.aviso
                 list.Add(p)
             Next
         End If
