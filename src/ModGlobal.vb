@@ -2,7 +2,7 @@ Module ModGlobal
     Public Ruta As String
     Private borrar As Boolean
     Public Errores As New Text.StringBuilder
-    Public Errores1 As New Text.StringBuilder
+    Public ErroresAvisos As New Text.StringBuilder
     Public ws As New wsAntilavado.wsAntilavado
     Public Reporte As New wsAntilavado.clsReporte
     Public Config As New Configuracion
@@ -39,9 +39,9 @@ Module ModGlobal
         Dim archivo As New clsArchivo
         Dim informe As New clsInforme(Reporte.Encabezados(0).MesReportado)
         informe.AgregarSujeto_Obligado("TPP", Reporte.Encabezados(0).ClaveSujeto, "")
-        ' Errores1 is reset on every run. Errores is not, so on success its text keeps growing
-        ' across runs.
-        Errores1 = New Text.StringBuilder
+        ' ErroresAvisos is reset on every run. Errores is not, so on success its text keeps
+        ' growing across runs.
+        ErroresAvisos = New Text.StringBuilder
 
         For Each enc As wsAntilavado.clsReporteEnc In Reporte.Encabezados
             Dim Aviso As New clsAviso(enc.Prioridad, "VALES")
@@ -53,8 +53,8 @@ Module ModGlobal
 
 
             Dim datOperacion As New clsDatosOperacion
-            Dim persona As New clsPersonaAviso
-            Dim persona1 As New clsPersona
+            Dim personaAviso As New clsPersonaAviso
+            Dim persona As New clsPersona
             Dim domic As New clsDomicilio
 
             With enc
@@ -81,14 +81,14 @@ Module ModGlobal
                     ' A CURP of "." is sent as no CURP.
                     If .CURP <> "." Then CURP = .CURP Else CURP = ""
 
-                    ' A TipoPersona other than 1 or 2 leaves persona1 with no person item.
+                    ' A TipoPersona other than 1 or 2 leaves persona with no person item.
                     Select Case .TipoPersona
                         Case 1
-                            persona1.AgregarPersonaFisica(ValidaDatos(.Nombre), ValidaDatos(.ApellidoPaterno), ValidaDatos(.ApellidoMaterno), ValidaActividad(.ActividadEconomica), fechanac, .RFC, CURP, .PaisNacionalidad)
+                            persona.AgregarPersonaFisica(ValidaDatos(.Nombre), ValidaDatos(.ApellidoPaterno), ValidaDatos(.ApellidoMaterno), ValidaActividad(.ActividadEconomica), fechanac, .RFC, CURP, .PaisNacionalidad)
                         Case 2
                             Dim representante As New clsRepresentanteLegal
                             representante.AgregarDatos(ValidaDatos(.Nombre), ValidaDatos(.ApellidoPaterno), ValidaDatos(.ApellidoMaterno), fechanac, ValidaRFCApoderado(.RFC), CURP)
-                            persona1.AgregarPersonaMoral(ValidaRazon(.DenominacionRazon), ValidaActividad(.ActividadEconomica), representante, fechaCons, .RFCMoral, .PaisNacionalidad)
+                            persona.AgregarPersonaMoral(ValidaRazon(.DenominacionRazon), ValidaActividad(.ActividadEconomica), representante, fechaCons, .RFCMoral, .PaisNacionalidad)
                     End Select
 
                     ' Only a single space in ColoniaExt selects the national address. Any other
@@ -124,28 +124,28 @@ Module ModGlobal
                     Next
                 Catch ex As Exception
                     If enc.TipoPersona = 1 Then
-                        Errores1.AppendLine(ex.Message & " RFC: " & enc.RFC)
+                        ErroresAvisos.AppendLine(ex.Message & " RFC: " & enc.RFC)
                     Else
-                        Errores1.AppendLine(ex.Message & " RFC: " & enc.RFCMoral)
+                        ErroresAvisos.AppendLine(ex.Message & " RFC: " & enc.RFCMoral)
                     End If
                 End Try
 
 
 
             End With
-            persona.AgregarPersona(persona1)
-            persona.AgregarTipoDomicilio(domic)
+            personaAviso.AgregarPersona(persona)
+            personaAviso.AgregarTipoDomicilio(domic)
 
             Aviso.AgregarDetalleOperacion(detOperacion)
-            Aviso.AgregarPersona(persona)
+            Aviso.AgregarPersona(personaAviso)
             ' Notices with no operations are left out of the report and logged instead.
             If detOperacion.operaciones.Count > 0 Then
                 informe.AgregarAviso(Aviso)
             Else
                 If enc.TipoPersona = 1 Then
-                    Errores1.AppendLine("Aviso sin operaciones RFC: " & enc.RFC)
+                    ErroresAvisos.AppendLine("Aviso sin operaciones RFC: " & enc.RFC)
                 Else
-                    Errores1.AppendLine("Aviso sin operaciones RFC: " & enc.RFCMoral)
+                    ErroresAvisos.AppendLine("Aviso sin operaciones RFC: " & enc.RFCMoral)
                 End If
             End If
 
@@ -156,12 +156,12 @@ Module ModGlobal
         ' borrar is never assigned in this module, so False is always passed.
         If archivo.GeneraXML(Ruta, NombreArchivo, True, borrar) Then
             Errores.AppendLine("Archivo " & Ruta & "\" & NombreArchivo & " fue Generado Correctamente")
-            Errores.AppendLine(Errores1.ToString)
+            Errores.AppendLine(ErroresAvisos.ToString)
         Else
             ' On failure the builder from archivo replaces Errores, and its earlier text is
             ' dropped.
             Errores = archivo.totErrores
-            Errores.AppendLine(Errores1.ToString)
+            Errores.AppendLine(ErroresAvisos.ToString)
         End If
     End Sub
 
@@ -188,8 +188,7 @@ Module ModGlobal
     ''' </summary>
     Private Function ValidaDomicilio(ByVal Valor As String) As String
         Valor = Valor.ToUpper.Replace("Á", "A").Replace("É", "E").Replace("Í", "I").Replace("Ó", "O").Replace("Ú", "U").Replace("Ü", "U").Replace("ª", "").Replace("´", "")
-        Dim txt As String = Valor.ToUpper.Replace("#", ".").Replace(";", ":").Replace("°", "").Replace("º", "").Replace("_", "-").Replace("+", "").Replace("""", "")
-        Return txt
+        Return Valor.ToUpper.Replace("#", ".").Replace(";", ":").Replace("°", "").Replace("º", "").Replace("_", "-").Replace("+", "").Replace("""", "")
     End Function
     ''' <summary>
     ''' Removes every digit and most punctuation from personal names. Example: "María-José 2"
@@ -197,8 +196,7 @@ Module ModGlobal
     ''' </summary>
     Private Function ValidaDatos(ByVal Valor As String) As String
         Valor = Valor.Replace("0", "").Replace("1", "").Replace("2", "").Replace("3", "").Replace("4", "").Replace("5", "").Replace("6", "").Replace("7", "").Replace("8", "").Replace("9", "")
-        Dim txt As String = Valor.ToUpper.Replace("Á", "A").Replace("É", "E").Replace("Í", "I").Replace("Ó", "O").Replace("Ú", "U").Replace(".", "").Replace("-", "").Replace("_", "").Replace("Ü", "U").Replace("""", "").Replace("ª", "").Replace("´", "").Replace(",", "").Replace("/", "")
-        Return txt
+        Return Valor.ToUpper.Replace("Á", "A").Replace("É", "E").Replace("Í", "I").Replace("Ó", "O").Replace("Ú", "U").Replace(".", "").Replace("-", "").Replace("_", "").Replace("Ü", "U").Replace("""", "").Replace("ª", "").Replace("´", "").Replace(",", "").Replace("/", "")
     End Function
 
     ''' <summary>
@@ -206,8 +204,7 @@ Module ModGlobal
     ''' Example: "Comercial Á.B., S.A." becomes "COMERCIAL AB, SA".
     ''' </summary>
     Private Function ValidaRazon(ByVal Valor As String) As String
-        Dim txt As String = Valor.ToUpper.Replace("Á", "A").Replace("É", "E").Replace("Í", "I").Replace("Ó", "O").Replace("Ú", "U").Replace(".", "").Replace("Ü", "U").Replace("""", "")
-        Return txt
+        Return Valor.ToUpper.Replace("Á", "A").Replace("É", "E").Replace("Í", "I").Replace("Ó", "O").Replace("Ú", "U").Replace(".", "").Replace("Ü", "U").Replace("""", "")
     End Function
 
 End Module
